@@ -1,0 +1,157 @@
+' Each test drives the program's own Form1 as a user would, against the I8123W_Net stand-in and a
+' bus file of its own, and closes the form at the end, which shuts its master down.
+Public Class Form1Tests
+    Implements IDisposable
+
+    Private ReadOnly BusFile As String = Path.GetTempFileName()
+    Private Form As New Form1
+    Private Messages As Integer
+
+    Public Sub New()
+        WriteBus("1  1000 00  91 01 0F 00", "1  1018 01  78 56 34 12")
+        Environment.SetEnvironmentVariable("I8123W_BUS", BusFile)
+        Form.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Form.Close()
+        File.Delete(BusFile)
+    End Sub
+
+    ' The module sits in slot 2 and the bus runs at baud code 4 (250 kbps).
+    Private Sub WriteBus(ByVal ParamArray entries() As String)
+        File.WriteAllLines(BusFile, {"slot 2", "baud 4"}.Concat(entries))
+    End Sub
+
+    ' Clicks the button; a timer counts and closes each message box that the click opens.
+    Private Sub Click(ByVal button As Button)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Form).ToList()
+                                       Messages += 1
+                                       box.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+        button.PerformClick()
+        timer.Dispose()
+    End Sub
+
+    Private Sub InitMaster()
+        Form.Combo_Slot.SelectedIndex = 2
+        Form.Combo_Baud.SelectedIndex = 4
+        Click(Form.Btn_Initial)
+    End Sub
+
+    Private Sub AddNode(ByVal node As Integer)
+        Form.Combo_Node.SelectedIndex = node - 1
+        Click(Form.Btn_AddNode)
+    End Sub
+
+    Private Sub ReadSDO(ByVal index As String, ByVal subindex As String)
+        Form.Text_Index.Text = index
+        Form.Text_SubIndex.Text = subindex
+        Click(Form.Btn_ReadSDO)
+    End Sub
+
+    <Fact>
+    Public Sub InitialMaster_LocksSlotAndBaud_OrShowsErrorOnSlotWithoutModule()
+        Form.Combo_Slot.SelectedIndex = 3
+        Click(Form.Btn_Initial)
+        Assert.Equal(1, Messages)
+        Assert.True(Form.Combo_Slot.Enabled)
+        Assert.False(Form.Btn_AddNode.Enabled)
+
+        InitMaster()
+        Assert.Equal(1, Messages)
+        Assert.False(Form.Combo_Slot.Enabled Or Form.Combo_Baud.Enabled Or Form.Btn_Initial.Visible)
+        Assert.True(Form.Combo_Node.Enabled And Form.Btn_AddNode.Enabled And Form.Btn_Shutdown.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Shutdown_ReturnsToStart_AndMasterStartsAgain()
+        InitMaster()
+        AddNode(1)
+        Click(Form.Btn_Shutdown)
+        Assert.True(Form.Combo_Slot.Enabled And Form.Combo_Baud.Enabled And Form.Btn_Initial.Visible And Form.Btn_AddNode.Visible)
+        Assert.False(Form.Combo_Node.Enabled Or Form.Btn_AddNode.Enabled Or Form.Btn_Remove.Enabled Or Form.Pal_SDO.Enabled)
+
+        InitMaster()
+        Assert.Equal(0, Messages)
+        Assert.False(Form.Btn_Initial.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub AddNode_OpensSdoPanel_OrShowsErrorForNodeOffTheBus()
+        InitMaster()
+        AddNode(3)
+        Assert.Equal(1, Messages)
+        Assert.True(Form.Btn_AddNode.Visible)
+        Assert.False(Form.Pal_SDO.Enabled)
+
+        AddNode(1)
+        Assert.Equal(1, Messages)
+        Assert.False(Form.Btn_AddNode.Visible Or Form.Combo_Node.Enabled)
+        Assert.True(Form.Btn_Remove.Enabled And Form.Pal_SDO.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveNode_ClosesSdoPanel()
+        InitMaster()
+        AddNode(1)
+        Click(Form.Btn_Remove)
+        Assert.Equal(0, Messages)
+        Assert.False(Form.Pal_SDO.Enabled Or Form.Btn_Remove.Enabled)
+        Assert.True(Form.Btn_AddNode.Visible And Form.Btn_AddNode.Enabled And Form.Combo_Node.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ReadSDO_ListsTheEntrysBytes()
+        InitMaster()
+        AddNode(1)
+        ReadSDO("1018", "1")
+        Assert.Equal({"1018-01: 78 56 34 12 "}, Form.List_SDOData.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
+    Public Sub ReadSDO_ListsAbort_OrShowsErrorWhenNodeIsGone()
+        InitMaster()
+        AddNode(1)
+        ReadSDO("2000", "0")
+        WriteBus()
+        ReadSDO("1000", "0")
+        Assert.Equal({"2000-00: 00 00 02 06 : Read Abort"}, Form.List_SDOData.Items.Cast(Of String))
+        Assert.Equal(1, Messages)
+    End Sub
+
+    <Fact>
+    Public Sub Clear_EmptiesTheList()
+        InitMaster()
+        AddNode(1)
+        ReadSDO("1000", "0")
+        Click(Form.Btn_Clear)
+        Assert.Empty(Form.List_SDOData.Items)
+    End Sub
+
+    <Fact>
+    Public Sub IndexBoxes_KeepHex()
+        Form.Text_Index.Text = "1g"
+        Form.Text_SubIndex.Text = "1g"
+        Assert.Equal({"1", "1"}, {Form.Text_Index.Text, Form.Text_SubIndex.Text})
+        Form.Text_Index.Text = "0010"
+        Assert.Equal("10", Form.Text_Index.Text)
+        Form.Text_Index.Text = ""
+        Assert.Equal("0", Form.Text_Index.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheWindow_ShutsTheMasterDown()
+        InitMaster()
+        Form.Close()
+        Form = New Form1
+        Form.Show()
+        InitMaster()
+        Assert.Equal(0, Messages)
+        Assert.False(Form.Btn_Initial.Visible)
+    End Sub
+End Class
