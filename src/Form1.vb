@@ -150,7 +150,7 @@ Public Class Form1
         Dim datalen As UInt16
         Dim strdata As String
 
-        index = Val("&H" & Text_Index.Text)
+        index = Val("&H" & Text_Index.Text) And &HFFFF
         subindex = Val("&H" & Text_SubIndex.Text)
         ret = I8123W.I8123_SDOReadData(SLOT, NODE, index, subindex, datalen, data)
         ' Code 25 is not treated as a failure: the bytes returned so far are still listed, tagged
@@ -178,7 +178,9 @@ Public Class Form1
 
         ' Val with "&H" reads the text as hex and stops at the first non-hex character, so "1g"
         ' becomes 1 and is rewritten as "1". Leading zeros are dropped, so "0010" shows as "10".
-        tmp = Val("&H" & Text_Index.Text)
+        ' Val reads four hex digits as a signed 16-bit value (8000 as -32768); And &HFFFF keeps the
+        ' low 16 bits, so 8000 to FFFF fit the UInt16.
+        tmp = Val("&H" & Text_Index.Text) And &HFFFF
         Text_Index.Text = Hex(tmp)
 
         ' Rewriting Text moves the caret to the start; this puts it back at the end so typing

@@ -145,6 +145,16 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub IndexFrom8000ToFFFF_StaysAsTyped_AndIsRead()
+        WriteBus("1  FFFF 00  01")
+        InitMaster()
+        AddNode(1)
+        ReadSDO("FFFF", "0")
+        Assert.Equal("FFFF", Form.Text_Index.Text)
+        Assert.Equal({"FFFF-00: 01 "}, Form.List_SDOData.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
     Public Sub ClosingTheWindow_ShutsTheMasterDown()
         InitMaster()
         Form.Close()
