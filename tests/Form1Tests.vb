@@ -4,17 +4,17 @@ Public Class Form1Tests
     Implements IDisposable
 
     Private ReadOnly BusFile As String = Path.GetTempFileName()
-    Private Form As New Form1
+    Private Window As New Form1
     Private Messages As Integer
 
     Public Sub New()
         WriteBus("1  1000 00  91 01 0F 00", "1  1018 01  78 56 34 12")
         Environment.SetEnvironmentVariable("I8123W_BUS", BusFile)
-        Form.Show()
+        Window.Show()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Close()
+        Window.Close()
         File.Delete(BusFile)
     End Sub
 
@@ -27,7 +27,7 @@ Public Class Form1Tests
     Private Sub Click(ByVal button As Button)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Form).ToList()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Window).ToList()
                                        Messages += 1
                                        box.Close()
                                    Next
@@ -38,47 +38,47 @@ Public Class Form1Tests
     End Sub
 
     Private Sub InitMaster()
-        Form.Combo_Slot.SelectedIndex = 2
-        Form.Combo_Baud.SelectedIndex = 4
-        Click(Form.Btn_Initial)
+        Window.Combo_Slot.SelectedIndex = 2
+        Window.Combo_Baud.SelectedIndex = 4
+        Click(Window.Btn_Initial)
     End Sub
 
     Private Sub AddNode(ByVal node As Integer)
-        Form.Combo_Node.SelectedIndex = node - 1
-        Click(Form.Btn_AddNode)
+        Window.Combo_Node.SelectedIndex = node - 1
+        Click(Window.Btn_AddNode)
     End Sub
 
     Private Sub ReadSDO(ByVal index As String, ByVal subindex As String)
-        Form.Text_Index.Text = index
-        Form.Text_SubIndex.Text = subindex
-        Click(Form.Btn_ReadSDO)
+        Window.Text_Index.Text = index
+        Window.Text_SubIndex.Text = subindex
+        Click(Window.Btn_ReadSDO)
     End Sub
 
     <Fact>
     Public Sub InitialMaster_LocksSlotAndBaud_OrShowsErrorOnSlotWithoutModule()
-        Form.Combo_Slot.SelectedIndex = 3
-        Click(Form.Btn_Initial)
+        Window.Combo_Slot.SelectedIndex = 3
+        Click(Window.Btn_Initial)
         Assert.Equal(1, Messages)
-        Assert.True(Form.Combo_Slot.Enabled)
-        Assert.False(Form.Btn_AddNode.Enabled)
+        Assert.True(Window.Combo_Slot.Enabled)
+        Assert.False(Window.Btn_AddNode.Enabled)
 
         InitMaster()
         Assert.Equal(1, Messages)
-        Assert.False(Form.Combo_Slot.Enabled Or Form.Combo_Baud.Enabled Or Form.Btn_Initial.Visible)
-        Assert.True(Form.Combo_Node.Enabled And Form.Btn_AddNode.Enabled And Form.Btn_Shutdown.Enabled)
+        Assert.False(Window.Combo_Slot.Enabled Or Window.Combo_Baud.Enabled Or Window.Btn_Initial.Visible)
+        Assert.True(Window.Combo_Node.Enabled And Window.Btn_AddNode.Enabled And Window.Btn_Shutdown.Enabled)
     End Sub
 
     <Fact>
     Public Sub Shutdown_ReturnsToStart_AndMasterStartsAgain()
         InitMaster()
         AddNode(1)
-        Click(Form.Btn_Shutdown)
-        Assert.True(Form.Combo_Slot.Enabled And Form.Combo_Baud.Enabled And Form.Btn_Initial.Visible And Form.Btn_AddNode.Visible)
-        Assert.False(Form.Combo_Node.Enabled Or Form.Btn_AddNode.Enabled Or Form.Btn_Remove.Enabled Or Form.Pal_SDO.Enabled)
+        Click(Window.Btn_Shutdown)
+        Assert.True(Window.Combo_Slot.Enabled And Window.Combo_Baud.Enabled And Window.Btn_Initial.Visible And Window.Btn_AddNode.Visible)
+        Assert.False(Window.Combo_Node.Enabled Or Window.Btn_AddNode.Enabled Or Window.Btn_Remove.Enabled Or Window.Pal_SDO.Enabled)
 
         InitMaster()
         Assert.Equal(0, Messages)
-        Assert.False(Form.Btn_Initial.Visible)
+        Assert.False(Window.Btn_Initial.Visible)
     End Sub
 
     <Fact>
@@ -86,23 +86,23 @@ Public Class Form1Tests
         InitMaster()
         AddNode(3)
         Assert.Equal(1, Messages)
-        Assert.True(Form.Btn_AddNode.Visible)
-        Assert.False(Form.Pal_SDO.Enabled)
+        Assert.True(Window.Btn_AddNode.Visible)
+        Assert.False(Window.Pal_SDO.Enabled)
 
         AddNode(1)
         Assert.Equal(1, Messages)
-        Assert.False(Form.Btn_AddNode.Visible Or Form.Combo_Node.Enabled)
-        Assert.True(Form.Btn_Remove.Enabled And Form.Pal_SDO.Enabled)
+        Assert.False(Window.Btn_AddNode.Visible Or Window.Combo_Node.Enabled)
+        Assert.True(Window.Btn_Remove.Enabled And Window.Pal_SDO.Enabled)
     End Sub
 
     <Fact>
     Public Sub RemoveNode_ClosesSdoPanel()
         InitMaster()
         AddNode(1)
-        Click(Form.Btn_Remove)
+        Click(Window.Btn_Remove)
         Assert.Equal(0, Messages)
-        Assert.False(Form.Pal_SDO.Enabled Or Form.Btn_Remove.Enabled)
-        Assert.True(Form.Btn_AddNode.Visible And Form.Btn_AddNode.Enabled And Form.Combo_Node.Enabled)
+        Assert.False(Window.Pal_SDO.Enabled Or Window.Btn_Remove.Enabled)
+        Assert.True(Window.Btn_AddNode.Visible And Window.Btn_AddNode.Enabled And Window.Combo_Node.Enabled)
     End Sub
 
     <Fact>
@@ -110,7 +110,7 @@ Public Class Form1Tests
         InitMaster()
         AddNode(1)
         ReadSDO("1018", "1")
-        Assert.Equal({"1018-01: 78 56 34 12 "}, Form.List_SDOData.Items.Cast(Of String))
+        Assert.Equal({"1018-01: 78 56 34 12 "}, Window.List_SDOData.Items.Cast(Of String))
     End Sub
 
     <Fact>
@@ -120,7 +120,7 @@ Public Class Form1Tests
         ReadSDO("2000", "0")
         WriteBus()
         ReadSDO("1000", "0")
-        Assert.Equal({"2000-00: 00 00 02 06 : Read Abort"}, Form.List_SDOData.Items.Cast(Of String))
+        Assert.Equal({"2000-00: 00 00 02 06 : Read Abort"}, Window.List_SDOData.Items.Cast(Of String))
         Assert.Equal(1, Messages)
     End Sub
 
@@ -129,19 +129,19 @@ Public Class Form1Tests
         InitMaster()
         AddNode(1)
         ReadSDO("1000", "0")
-        Click(Form.Btn_Clear)
-        Assert.Empty(Form.List_SDOData.Items)
+        Click(Window.Btn_Clear)
+        Assert.Empty(Window.List_SDOData.Items)
     End Sub
 
     <Fact>
     Public Sub IndexBoxes_KeepHex()
-        Form.Text_Index.Text = "1g"
-        Form.Text_SubIndex.Text = "1g"
-        Assert.Equal({"1", "1"}, {Form.Text_Index.Text, Form.Text_SubIndex.Text})
-        Form.Text_Index.Text = "0010"
-        Assert.Equal("10", Form.Text_Index.Text)
-        Form.Text_Index.Text = ""
-        Assert.Equal("0", Form.Text_Index.Text)
+        Window.Text_Index.Text = "1g"
+        Window.Text_SubIndex.Text = "1g"
+        Assert.Equal({"1", "1"}, {Window.Text_Index.Text, Window.Text_SubIndex.Text})
+        Window.Text_Index.Text = "0010"
+        Assert.Equal("10", Window.Text_Index.Text)
+        Window.Text_Index.Text = ""
+        Assert.Equal("0", Window.Text_Index.Text)
     End Sub
 
     <Fact>
@@ -150,18 +150,18 @@ Public Class Form1Tests
         InitMaster()
         AddNode(1)
         ReadSDO("FFFF", "0")
-        Assert.Equal("FFFF", Form.Text_Index.Text)
-        Assert.Equal({"FFFF-00: 01 "}, Form.List_SDOData.Items.Cast(Of String))
+        Assert.Equal("FFFF", Window.Text_Index.Text)
+        Assert.Equal({"FFFF-00: 01 "}, Window.List_SDOData.Items.Cast(Of String))
     End Sub
 
     <Fact>
     Public Sub ClosingTheWindow_ShutsTheMasterDown()
         InitMaster()
-        Form.Close()
-        Form = New Form1
-        Form.Show()
+        Window.Close()
+        Window = New Form1
+        Window.Show()
         InitMaster()
         Assert.Equal(0, Messages)
-        Assert.False(Form.Btn_Initial.Visible)
+        Assert.False(Window.Btn_Initial.Visible)
     End Sub
 End Class
