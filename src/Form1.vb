@@ -143,7 +143,7 @@ Public Class Form1
     End Sub
 
     Private Sub Btn_ReadSDO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_ReadSDO.Click
-        Dim idx As UInt16
+        Dim idx As Integer
         Dim index As UInt16
         Dim subindex As Byte
         Dim data(50) As Byte
@@ -161,8 +161,9 @@ Public Class Form1
         Else
             ' Example line: "1000-00: 01 02 " for index 1000h, subindex 00h and two bytes.
             strdata = index.ToString("X4") & "-" & subindex.ToString("X2") & ": "
-            ' data holds 51 bytes (indices 0 to 50); datalen sets how many of them are listed.
-            For idx = 0 To datalen - 1
+            ' data holds 51 bytes (indices 0 to 50); datalen sets how many of them are listed, none
+            ' for an empty entry and at most the 51.
+            For idx = 0 To Math.Min(datalen, data.Length) - 1
                 strdata = strdata & data(idx).ToString("X2") & " "
             Next
             If ret = 25 Then

@@ -8,7 +8,7 @@ Public Class Form1Tests
     Private Messages As Integer
 
     Public Sub New()
-        WriteBus("1  1000 00  91 01 0F 00", "1  1018 01  78 56 34 12")
+        WriteBus("1  1000 00  91 01 0F 00", "1  1008 00", "1  1018 01  78 56 34 12")
         Environment.SetEnvironmentVariable("I8123W_BUS", BusFile)
         Window.Show()
     End Sub
@@ -110,7 +110,8 @@ Public Class Form1Tests
         InitMaster()
         AddNode(1)
         ReadSDO("1018", "1")
-        Assert.Equal({"1018-01: 78 56 34 12 "}, Window.List_SDOData.Items.Cast(Of String))
+        ReadSDO("1008", "0")
+        Assert.Equal({"1018-01: 78 56 34 12 ", "1008-00: "}, Window.List_SDOData.Items.Cast(Of String))
     End Sub
 
     <Fact>
