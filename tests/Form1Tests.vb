@@ -33,8 +33,11 @@ Public Class Form1Tests
                                    Next
                                End Sub
         timer.Start()
-        button.PerformClick()
-        timer.Dispose()
+        Try
+            button.PerformClick()
+        Finally
+            timer.Dispose()
+        End Try
     End Sub
 
     Private Sub InitMaster()
