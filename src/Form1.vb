@@ -20,9 +20,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
-        Dim ret As UInt16
-
-        ret = I8123W.I8123_ShutdownMaster(SLOT)
+        I8123W.I8123_ShutdownMaster(SLOT)
     End Sub
 
     Private Sub Combo_Slot_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo_Slot.SelectedIndexChanged
